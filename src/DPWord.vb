@@ -8,7 +8,9 @@ Public Class DPWord
         Dim Count As Integer = 0
         Dim WordAPP As Object, ActVersion As String
         Try
-            WordAPP = getApplication(False)
+            ' A running WINWORD is the user's own Word: it is attached to and stays shown.
+            Dim Running As Integer = System.Diagnostics.Process.GetProcessesByName("WINWORD").Length
+            WordAPP = getApplication(Running > 0)
             ActVersion = WordAPP.Version
             ' InStr returns the match position or 0, so any nonzero result counts as true;
             ' branches are tried in order and the first digit found decides the label.
@@ -25,9 +27,10 @@ Public Class DPWord
             Else
                 ActVersion = "-1"
             End If
-            ' Quits whenever no documents are open, whether the instance was started here or
-            ' attached to.
-            If WordAPP.Documents.Count <= 0 Then
+            ' Quits, when no documents are open, only an instance started here: none was running,
+            ' or attaching failed and a new WINWORD was started.
+            If (Running = 0 OrElse System.Diagnostics.Process.GetProcessesByName("WINWORD").Length > Running) _
+                AndAlso WordAPP.Documents.Count <= 0 Then
                 WordAPP.Quit()
             End If
         Catch
