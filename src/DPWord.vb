@@ -5,7 +5,6 @@ Public Class DPWord
     ''' 获取当前使用的Word版本
     ''' </summary>
     Public Shared Function getVersion() As String
-        Dim Count As Integer = 0
         Dim WordAPP As Object, ActVersion As String
         Try
             ' A running WINWORD is the user's own Word: it is attached to and stays shown.
